@@ -47,4 +47,20 @@ Public Class MDIFrmTests
             Assert.NotEqual(windows(0).Left, windows(1).Left)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RefreshMenuShowsEachWindowItsOwnReading()
+        Using main As New MDIFrm
+            main.Show()
+            main.追加OToolStripMenuItem.PerformClick()
+            main.追加OToolStripMenuItem.PerformClick()
+            Dim windows = main.MdiChildren.Cast(Of FrmMain)().ToArray()
+            windows(0).txtUrl.Text = StartSensor("21.0", Path.Combine(Folder, "first.txt"))
+            windows(1).txtUrl.Text = StartSensor("-3.5", Path.Combine(Folder, "second.txt"))
+
+            main.更新UToolStripMenuItem.PerformClick()
+
+            Assert.Equal({"21.0", "-3.5"}, windows.Select(Function(w) w.lblTemp.Text))
+        End Using
+    End Sub
 End Class
