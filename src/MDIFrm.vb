@@ -108,11 +108,10 @@ Public Class MDIFrm
 
         i = 0
         ' Each window takes eight lines: address, log folder, top, left, height, width, interval,
-        ' logging flag. An empty line or end of file ends the loop, so a window saved with an
-        ' empty address also hides every window after it.
+        ' logging flag. Only the end of the file ends the loop.
         Do
             Url = textReader.ReadLine
-            If Url = "" Then
+            If Url Is Nothing Then
                 Exit Do
             End If
             ReDim Preserve MdiForm(i)
@@ -124,8 +123,7 @@ Public Class MDIFrm
             Left = textReader.ReadLine()
             MdiForm(i).Height = textReader.ReadLine()
             MdiForm(i).Width = textReader.ReadLine()
-            ' The interval line must parse as an Integer or this throws.
-            MdiForm(i).txtTimeSpan.Text = CType(textReader.ReadLine(), Integer)
+            MdiForm(i).txtTimeSpan.Text = textReader.ReadLine()
             If CType(textReader.ReadLine(), Integer) = 1 Then
                 MdiForm(i).chkLoggingFlg.Checked = True
             Else

@@ -25,6 +25,24 @@ Public Class MDIFrmTests
     End Sub
 
     <Fact>
+    Public Sub ProjectLoadKeepsAWindowWithNoAddressOrIntervalAndThoseAfterIt()
+        File.WriteAllLines("three.prj", {"600", "800",
+            "127.0.0.1:9", Folder, "0", "0", "122", "381", "5", "0",
+            "", Folder, "10", "20", "122", "381", "", "0",
+            "localhost:9", Folder, "20", "40", "122", "381", "7", "0"})
+        File.WriteAllText("setting.ini", Path.Combine(Folder, "three.prj"))
+
+        Using main As New MDIFrm
+            main.Show()
+            Dim windows = main.MdiChildren.Cast(Of FrmMain)().ToArray()
+
+            Assert.Equal(3, windows.Length)
+            Assert.Contains(windows, Function(w) w.txtUrl.Text = "localhost:9")
+            Assert.Equal("", Assert.Single(windows, Function(w) w.txtUrl.Text = "").txtTimeSpan.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AddMenuOpensOneMoreSensorWindow()
         Using main As New MDIFrm
             main.Show()
