@@ -14,7 +14,7 @@ Public Class FrmMain
 
     Private Sub txtTimeSpan_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeSpan.KeyPress
 
-        If e.KeyChar < "0" OrElse "9" < e.KeyChar Then
+        If (e.KeyChar < "0" OrElse "9" < e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If
 
@@ -25,9 +25,10 @@ Public Class FrmMain
     End Sub
 
     Private Sub txtTimeSpan_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTimeSpan.TextChanged
-        ' An empty box keeps the last interval, and zero is raised to one second.
-        If txtTimeSpan.Text <> "" Then
-            Dim timeSpan As Integer = CInt(txtTimeSpan.Text)
+        ' An empty box, or one that holds no Integer, keeps the last interval, and zero is raised to
+        ' one second.
+        Dim timeSpan As Integer
+        If Integer.TryParse(txtTimeSpan.Text, timeSpan) Then
             If timeSpan >= 1 Then
                 interval = timeSpan
             Else
@@ -67,12 +68,16 @@ Public Class FrmMain
                 Dim HMS As String = date1.ToLongTimeString
 
                 Dim WriteStream As TextWriter
-                ' The address becomes part of the file name, so "host:80/a" becomes "host_80_a",
-                ' giving one file per day per sensor.
+                ' The address becomes part of the file name, so "host:80/a" becomes "host_80_a", as
+                ' does any other character a file name cannot hold, giving one file per day per sensor.
                 Dim url As String = txtUrl.Text.Replace(":", "_")
                 url = url.Replace("/", "_")
+                For Each c As Char In Path.GetInvalidFileNameChars()
+                    url = url.Replace(c, "_"c)
+                Next
 
-                WriteStream = My.Computer.FileSystem.OpenTextFileWriter(txtLogFolder.Text & "\" & YMD & " " & url & ".csv", True, System.Text.Encoding.ASCII)
+                ' With no log folder chosen, the file goes to the working directory.
+                WriteStream = My.Computer.FileSystem.OpenTextFileWriter(Path.Combine(txtLogFolder.Text, YMD & " " & url & ".csv"), True, System.Text.Encoding.ASCII)
                 WriteStream.WriteLine(date1.ToString & "," & temp.ToString("0.0"))
 
                 WriteStream.Close()
@@ -136,6 +141,13 @@ Public Class FrmMain
         End If
 
         Dim temp As String = httpData.Substring(iSta + temperatureLen, iEnd - (iSta + temperatureLen))
+        If Not IsNumeric(temp) Then
+            lblStatus.Text = "異常"
+            lblStatus.ForeColor = Color.Red
+            lblTemp.Text = "NG"
+
+            Return -999
+        End If
 
         lblTemp.Text = temp
         lblStatus.Text = "待機中"
@@ -177,10 +189,15 @@ Public Class FrmMain
 
         Dim sr As New System.IO.StreamReader(recvStream, enc)
 
-        Dim text As String = sr.ReadToEnd()
-
-        sr.Close()
-        recvStream.Close()
+        Dim text As String = ""
+        Try
+            text = sr.ReadToEnd()
+        Catch ex As System.IO.IOException
+            ' A connection that breaks during the read gives an empty result, shown as NG.
+        Finally
+            sr.Close()
+            recvStream.Close()
+        End Try
 
         Return text
 

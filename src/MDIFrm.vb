@@ -15,9 +15,11 @@ Public Class MDIFrm
         textReader = My.Computer.FileSystem.OpenTextFileReader("setting.ini", System.Text.Encoding.Default)
 
         fileName = textReader.ReadLine()
-        LoadProject(fileName)
-
-        textReader.Close()
+        Try
+            LoadProject(fileName)
+        Finally
+            textReader.Close()
+        End Try
     End Sub
 
     '保存
@@ -101,43 +103,45 @@ Public Class MDIFrm
             Exit Sub
         End Try
 
-        SaveFlag = True
+        Try
+            SaveFlag = True
 
-        Me.Height = CType(textReader.ReadLine, Integer)
-        Me.Width = CType(textReader.ReadLine, Integer)
+            Me.Height = CType(textReader.ReadLine, Integer)
+            Me.Width = CType(textReader.ReadLine, Integer)
 
-        i = 0
-        ' Each window takes eight lines: address, log folder, top, left, height, width, interval,
-        ' logging flag. Only the end of the file ends the loop.
-        Do
-            Url = textReader.ReadLine
-            If Url Is Nothing Then
-                Exit Do
-            End If
-            ReDim Preserve MdiForm(i)
-            MdiForm(i) = New FrmMain
-            MdiForm(i).MdiParent = Me
-            MdiForm(i).txtUrl.Text = Url
-            MdiForm(i).txtLogFolder.Text = textReader.ReadLine
-            Top = textReader.ReadLine()
-            Left = textReader.ReadLine()
-            MdiForm(i).Height = textReader.ReadLine()
-            MdiForm(i).Width = textReader.ReadLine()
-            MdiForm(i).txtTimeSpan.Text = textReader.ReadLine()
-            If CType(textReader.ReadLine(), Integer) = 1 Then
-                MdiForm(i).chkLoggingFlg.Checked = True
-            Else
-                MdiForm(i).chkLoggingFlg.Checked = False
-            End If
-            MdiForm(i).Show()
-            ' Top and Left are set after Show so that the stored position replaces the placement
-            ' the child gets when first shown.
-            MdiForm(i).Top = Top
-            MdiForm(i).Left = Left
-            i = i + 1
-        Loop
-
-        textReader.Close()
+            i = 0
+            ' Each window takes eight lines: address, log folder, top, left, height, width, interval,
+            ' logging flag. Only the end of the file ends the loop.
+            Do
+                Url = textReader.ReadLine
+                If Url Is Nothing Then
+                    Exit Do
+                End If
+                ReDim Preserve MdiForm(i)
+                MdiForm(i) = New FrmMain
+                MdiForm(i).MdiParent = Me
+                MdiForm(i).txtUrl.Text = Url
+                MdiForm(i).txtLogFolder.Text = textReader.ReadLine
+                Top = textReader.ReadLine()
+                Left = textReader.ReadLine()
+                MdiForm(i).Height = textReader.ReadLine()
+                MdiForm(i).Width = textReader.ReadLine()
+                MdiForm(i).txtTimeSpan.Text = textReader.ReadLine()
+                If CType(textReader.ReadLine(), Integer) = 1 Then
+                    MdiForm(i).chkLoggingFlg.Checked = True
+                Else
+                    MdiForm(i).chkLoggingFlg.Checked = False
+                End If
+                MdiForm(i).Show()
+                ' Top and Left are set after Show so that the stored position replaces the placement
+                ' the child gets when first shown.
+                MdiForm(i).Top = Top
+                MdiForm(i).Left = Left
+                i = i + 1
+            Loop
+        Finally
+            textReader.Close()
+        End Try
     End Sub
 
     ''' <summary>

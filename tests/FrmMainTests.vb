@@ -24,6 +24,11 @@ Public Class FrmMainTests
             Assert.Equal(2, lines.Length)
             Assert.EndsWith(",23.5", lines(0))
             Assert.EndsWith(",19.0", lines(1))
+
+            ' With no log folder chosen, the file goes to the working directory.
+            window.txtLogFolder.Text = ""
+            window.Logging()
+            Assert.Single(Directory.GetFiles(Folder, "*.csv"))
         End Using
     End Sub
 
@@ -38,6 +43,13 @@ Public Class FrmMainTests
             Assert.Equal(-999, window.GetTemp())
             Assert.Equal("NG", window.lblTemp.Text)
             Assert.Equal("異常", window.lblStatus.Text)
+            window.Logging()
+            Assert.Empty(Directory.GetFiles(Folder, "*.csv"))
+
+            ' A device that shows dashes in place of a number fails the same way.
+            window.txtUrl.Text = StartSensor("--.-", Path.Combine(Folder, "reading.txt"))
+            Assert.Equal(-999, window.GetTemp())
+            Assert.Equal("NG", window.lblTemp.Text)
             window.Logging()
             Assert.Empty(Directory.GetFiles(Folder, "*.csv"))
         End Using
