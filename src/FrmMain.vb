@@ -77,7 +77,15 @@ Public Class FrmMain
                 Next
 
                 ' With no log folder chosen, the file goes to the working directory.
-                WriteStream = My.Computer.FileSystem.OpenTextFileWriter(Path.Combine(txtLogFolder.Text, YMD & " " & url & ".csv"), True, System.Text.Encoding.ASCII)
+                Try
+                    WriteStream = My.Computer.FileSystem.OpenTextFileWriter(Path.Combine(txtLogFolder.Text, YMD & " " & url & ".csv"), True, System.Text.Encoding.ASCII)
+                Catch ex As System.IO.IOException
+                    ' A missing folder, or a file that another program holds open, skips this
+                    ' reading, and the status shows it.
+                    lblStatus.Text = "異常"
+                    lblStatus.ForeColor = Color.Red
+                    Exit Sub
+                End Try
                 WriteStream.WriteLine(date1.ToString & "," & temp.ToString("0.0"))
 
                 WriteStream.Close()

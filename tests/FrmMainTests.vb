@@ -25,6 +25,11 @@ Public Class FrmMainTests
             Assert.EndsWith(",23.5", lines(0))
             Assert.EndsWith(",19.0", lines(1))
 
+            ' A log folder that does not exist skips the reading and shows the failure.
+            window.txtLogFolder.Text = Path.Combine(Folder, "missing")
+            window.Logging()
+            Assert.Equal("異常", window.lblStatus.Text)
+
             ' With no log folder chosen, the file goes to the working directory.
             window.txtLogFolder.Text = ""
             window.Logging()
