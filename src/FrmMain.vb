@@ -65,7 +65,6 @@ Public Class FrmMain
                 ' Slashes cannot appear in a file name, so a date like yyyy/MM/dd becomes
                 ' yyyy-MM-dd.
                 YMD = YMD.Replace("/", "-")
-                Dim HMS As String = date1.ToLongTimeString
 
                 Dim WriteStream As TextWriter
                 ' The address becomes part of the file name, so "host:80/a" becomes "host_80_a", as
