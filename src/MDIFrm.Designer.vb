@@ -24,12 +24,12 @@ Partial Class MDIFrm
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ファイルFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.プロジェクト新規作成NToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.プロジェクトPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.読み込みOToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.保存SToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.追加OToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.終了ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.表示VToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.更新UToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ウインドウWToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.左右に並べて表示HToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -40,7 +40,7 @@ Partial Class MDIFrm
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルFToolStripMenuItem, Me.ToolStripMenuItem1, Me.ウインドウWToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルFToolStripMenuItem, Me.表示VToolStripMenuItem, Me.ウインドウWToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(842, 26)
@@ -49,17 +49,17 @@ Partial Class MDIFrm
         '
         'ファイルFToolStripMenuItem
         '
-        Me.ファイルFToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.プロジェクト新規作成NToolStripMenuItem, Me.追加OToolStripMenuItem, Me.終了ToolStripMenuItem})
+        Me.ファイルFToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.プロジェクトPToolStripMenuItem, Me.追加OToolStripMenuItem, Me.終了ToolStripMenuItem})
         Me.ファイルFToolStripMenuItem.Name = "ファイルFToolStripMenuItem"
         Me.ファイルFToolStripMenuItem.Size = New System.Drawing.Size(85, 22)
         Me.ファイルFToolStripMenuItem.Text = "ファイル(&F)"
         '
-        'プロジェクト新規作成NToolStripMenuItem
+        'プロジェクトPToolStripMenuItem
         '
-        Me.プロジェクト新規作成NToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.読み込みOToolStripMenuItem, Me.保存SToolStripMenuItem})
-        Me.プロジェクト新規作成NToolStripMenuItem.Name = "プロジェクト新規作成NToolStripMenuItem"
-        Me.プロジェクト新規作成NToolStripMenuItem.Size = New System.Drawing.Size(165, 22)
-        Me.プロジェクト新規作成NToolStripMenuItem.Text = "プロジェクト(&P)"
+        Me.プロジェクトPToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.読み込みOToolStripMenuItem, Me.保存SToolStripMenuItem})
+        Me.プロジェクトPToolStripMenuItem.Name = "プロジェクトPToolStripMenuItem"
+        Me.プロジェクトPToolStripMenuItem.Size = New System.Drawing.Size(165, 22)
+        Me.プロジェクトPToolStripMenuItem.Text = "プロジェクト(&P)"
         '
         '読み込みOToolStripMenuItem
         '
@@ -85,12 +85,12 @@ Partial Class MDIFrm
         Me.終了ToolStripMenuItem.Size = New System.Drawing.Size(165, 22)
         Me.終了ToolStripMenuItem.Text = "終了(&X)"
         '
-        'ToolStripMenuItem1
+        '表示VToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.更新UToolStripMenuItem})
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(62, 22)
-        Me.ToolStripMenuItem1.Text = "表示(&V)"
+        Me.表示VToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.更新UToolStripMenuItem})
+        Me.表示VToolStripMenuItem.Name = "表示VToolStripMenuItem"
+        Me.表示VToolStripMenuItem.Size = New System.Drawing.Size(62, 22)
+        Me.表示VToolStripMenuItem.Text = "表示(&V)"
         '
         '更新UToolStripMenuItem
         '
@@ -141,7 +141,7 @@ Partial Class MDIFrm
     End Sub
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ファイルFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents プロジェクト新規作成NToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents プロジェクトPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 追加OToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 読み込みOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -150,7 +150,7 @@ Partial Class MDIFrm
     Friend WithEvents 左右に並べて表示HToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 上下に並べて表示TToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents アイコン整列aToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 表示VToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 更新UToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class
